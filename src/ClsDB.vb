@@ -94,7 +94,7 @@ Public Class ClsDB
             Return WS
         End Get
     End Property
-    Public Function ShellWebService(ByVal BoolRet As ClsBoolReturn) As ClsBoolReturn
+    Public Function ShellWebService(ByVal BoolRet As AppWS.ClsBoolReturn) As AppWS.ClsBoolReturn
         ' The message is stored before the throw, so it can still be read after a failed call.
         ShellWebServiceLastMsg = BoolRet.Msg
         If BoolRet.RetBool = False Then Throw New Exception(BoolRet.Msg)

@@ -46,12 +46,12 @@ Public Class FrmMain
 
     Private Sub AddMenus1(ByVal sender As Object, ByVal e As AddMenusEventArgs) Handles Me.AddMenus
         LeftMenuAdd("系统配置")
-        LeftMenuItemAdd("", 1001)
-        LeftMenuItemAdd("", 1002)
-        LeftMenuItemAdd("", 1003)
+        LeftMenuItemAdd("物品包配置", 1001)
+        LeftMenuItemAdd("科室（中转箱）配置", 1002)
+        LeftMenuItemAdd("修改我的密码", 1003)
         LeftMenuAdd("查询/报表")
-        LeftMenuItemAdd("", 1004)
-        LeftMenuItemAdd("", 1005)
+        LeftMenuItemAdd("无菌物品收发明细表", 1004)
+        LeftMenuItemAdd("无菌物品收发汇总表", 1005)
     End Sub
     Private Sub aDoMod1(ByVal sender As Object, ByVal e As DoModEventArgs) Handles Me.aDoMod
         DoMod(e.ModIndex)

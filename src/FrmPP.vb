@@ -10,7 +10,7 @@ Public Class FrmPP
     Private Function GetBeginAndEndDatetime() As String
         ' If either panel is hidden, the printout has no date-range line.
         If Me.PanTool.Visible And Me.PanDate.Visible Then
-            Return "查询时段:" & ModPublic.DB.BP.Item(BeginDate).FyyyyMMddHHmmss & "  --  " & ModPublic.DB.BP.Item(EndDate).FyyyyMMddHHmmss
+            Return "查询时段:" & ModPublic.DB.BP.GetDate(BeginDate).FyyyyMMddHHmmss & "  --  " & ModPublic.DB.BP.GetDate(EndDate).FyyyyMMddHHmmss
         Else
             Return ""
         End If

@@ -1,4 +1,5 @@
 Public Class FrmPPRec
+    Inherits FrmPP
     Sub New()
 
     End Sub

@@ -1,4 +1,5 @@
 Public Class FrmPPSumFid2
+    Inherits FrmPP
     Sub New()
 
     End Sub

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Runtime.Serialization.Formatters.Binary
 
-Public Class xGrid
+Partial Public Class xGrid
     Inherits DataGridView
     Private mWebserviceArrayObject As Object()
     Private mDataSourceWebserviceZIPByteArray As Byte()
@@ -674,6 +674,27 @@ Public Class xGrid
                     Return Me.SelectedRows(0)
                 End If
             End If
+        End Get
+    End Property
+
+    Public ReadOnly Property SelectedRow() As DataGridViewRow   '返回选择的单个行，没有选择或选择多行时返回Nothing
+        Get
+            Return SelRow(False)
+        End Get
+    End Property
+    Default Public Overloads ReadOnly Property Item(ShowErrMsg As Boolean) As DataGridViewRow   '同SelectedRow，ShowErrMsg控制没有选择时是否提示
+        Get
+            If ShowErrMsg AndAlso Me.SelectedRows.Count < 1 Then MsgBox("没有选择记录!", MsgBoxStyle.Information)
+            Return SelectedRow
+        End Get
+    End Property
+    Public ReadOnly Property SelectedRowDataTable(Optional ReturnNothing As Boolean = True) As DataRow   '返回选择行绑定的数据行，没有选择时ReturnNothing控制返回Nothing还是返回错误
+        Get
+            Dim NowRow = SelRow(Not ReturnNothing)
+            If NowRow Is Nothing Then Return Nothing
+            Dim v = TryCast(NowRow.DataBoundItem, DataRowView)
+            If v Is Nothing Then Return Nothing
+            Return v.Row
         End Get
     End Property
 

@@ -405,5 +405,112 @@ Namespace AppWS
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
     Public Delegate Sub BagRecSumFid2CompletedEventHandler(ByVal sender As Object, ByVal e As BagRecSumFid2CompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub BoxGetBagsCompletedEventHandler(ByVal sender As Object, ByVal e As BoxGetBagsCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub BoxSetBagsCompletedEventHandler(ByVal sender As Object, ByVal e As BoxSetBagsCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub DLSChangePasswordCompletedEventHandler(ByVal sender As Object, ByVal e As DLSChangePasswordCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub DLSKeHuEditCompletedEventHandler(ByVal sender As Object, ByVal e As DLSKeHuEditCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub DLSKeHuEditStopCompletedEventHandler(ByVal sender As Object, ByVal e As DLSKeHuEditStopCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub DLSKeHuRePasswordCompletedEventHandler(ByVal sender As Object, ByVal e As DLSKeHuRePasswordCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub DLSKeHuSelectCompletedEventHandler(ByVal sender As Object, ByVal e As DLSKeHuSelectCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub DLSLoginCompletedEventHandler(ByVal sender As Object, ByVal e As DLSLoginCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub HelloWorldCompletedEventHandler(ByVal sender As Object, ByVal e As HelloWorldCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuBagDelCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuBagDelCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuBagEditCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuBagEditCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuBagSelectCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuBagSelectCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuBagVisIndexCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuBagVisIndexCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuBoxEditNameCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuBoxEditNameCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuBoxEditStopCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuBoxEditStopCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuBoxSelectCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuBoxSelectCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuChangePasswordCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuChangePasswordCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuChangePasswordEventCSSDCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuChangePasswordEventCSSDCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuLoginCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuLoginCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub KeHuNowCompletedEventHandler(ByVal sender As Object, ByVal e As KeHuNowCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub UserEditCompletedEventHandler(ByVal sender As Object, ByVal e As UserEditCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub UserEventCSSDEditCompletedEventHandler(ByVal sender As Object, ByVal e As UserEventCSSDEditCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub UserEventCSSDSelectCompletedEventHandler(ByVal sender As Object, ByVal e As UserEventCSSDSelectCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub UserEventMsgEditCompletedEventHandler(ByVal sender As Object, ByVal e As UserEventMsgEditCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub UserEventMsgSelectCompletedEventHandler(ByVal sender As Object, ByVal e As UserEventMsgSelectCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub UserLoginCompletedEventHandler(ByVal sender As Object, ByVal e As UserLoginCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.2556.0")>  _
+    Public Delegate Sub UserSelectCompletedEventHandler(ByVal sender As Object, ByVal e As UserSelectCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2556.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Public Enum EnKeHuBagVisIndexMoveType
+        
+        FirstMove
+        
+        PMove
+        
+        NMove
+        
+        LastMove
+    End Enum
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2556.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Public Enum EnBagRecSumFid2Type
+        
+        FaFang
+        
+        HuiShou
+    End Enum
 
 End Namespace
