@@ -20,6 +20,7 @@ Public Class ClsDBMod
         ' Reapplies the icon each time the child is activated.
         AddHandler FF.Activated, Sub() FF.Icon = My.Resources.window16
         FF.Show()
+        If AddForms Then mForms(mNowModIndex) = FF
         Return FF
     End Function
 

@@ -59,6 +59,7 @@ Public Class FrmMain
 
     Public Function DoMod(ByVal Index As Integer) As Form
         Try
+            If DB.TestFormShowed(Index) Then Return DB.DoMod.NowForm
             Dim frm As Form = Nothing
             Select Case Index
                 Case 1001
