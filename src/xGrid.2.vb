@@ -198,7 +198,7 @@ Partial Public Class xGrid
         Private Sub DrawGridFooter(ByVal e As Drawing.Printing.PrintPageEventArgs, ByVal RowsPerPage As Integer)
             Dim f3 = New Font("宋体", 9)
             Dim NumTotal As Double = 0.0
-            NumTotal = grid.Rows.Count - 1
+            NumTotal = grid.Rows.Count
             Dim FooterText As String = " 第 " & PageNo.ToString() & " 页 共 " & Math.Ceiling(NumTotal / RowsPerPage).ToString() & " 页        打印时间:" & mNowDate.ToString("yyyy-MM-dd HH:mm:ss")
             e.Graphics.DrawString(FooterText, f3, Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - e.Graphics.MeasureString(FooterText, f3, e.MarginBounds.Width).Width) / 2, e.MarginBounds.Top + e.MarginBounds.Height + 31)
         End Sub

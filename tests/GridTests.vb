@@ -66,18 +66,18 @@ Public Class GridTests
     End Sub
 
     ' Draws the report's pages as the preview does, then prints them, as the preview's print button
-    ' does; gives the first page's image, the PDF's text and the PDF's page size.
+    ' does; gives the pages' images, the PDF's text and what pdfinfo says of it.
     Private Shared Function Print(ByVal Job As Action) As Object()
         Dim Folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         IO.Directory.CreateDirectory(Folder)
         Dim Before = IO.Directory.GetFiles(Folder, "*.pdf")
-        Dim Page As Bitmap = Nothing
+        Dim Pages As Bitmap() = Nothing
         Using New UserAnswers(Sub(F)
                                   Dim Doc = CType(F, PrintPreviewDialog).Document
                                   Dim Preview As New Printing.PreviewPrintController
                                   Doc.PrintController = Preview
                                   Doc.Print()
-                                  Page = CType(Preview.GetPreviewPageInfo()(0).Image, Bitmap)
+                                  Pages = Preview.GetPreviewPageInfo().Select(Function(p) CType(p.Image, Bitmap)).ToArray
                                   Doc.PrintController = New Printing.StandardPrintController
                                   Doc.Print()
                                   F.Close()
@@ -91,7 +91,7 @@ Public Class GridTests
             If Pdf IsNot Nothing AndAlso New IO.FileInfo(Pdf).Length > 0 Then Exit For
         Next
         Assert.NotNull(Pdf)
-        Return {Page, Run("pdftotext", """" & Pdf & """ -"), Run("pdfinfo", """" & Pdf & """").Split(ControlChars.Lf).First(Function(l) l.StartsWith("Page size"))}
+        Return {Pages, Run("pdftotext", """" & Pdf & """ -"), Run("pdfinfo", """" & Pdf & """")}
     End Function
 
     Private Shared Function Run(ByVal Program As String, ByVal Args As String) As String
@@ -118,7 +118,7 @@ Public Class GridTests
             For Each Landscape In {False, True}
                 Dim Button = If(Landscape, Frm.CmdPrintHenXiang, Frm.CmdPrint)
                 Dim Result = Print(Sub() Button.PerformClick())
-                Dim Page = CType(Result(0), Bitmap)
+                Dim Page = CType(Result(0), Bitmap())(0)
                 ' The footer lies 31 below the bottom margin of the page as it is turned.
                 Dim PageHeight = If(Landscape, Math.Min(Page.Width, Page.Height), Math.Max(Page.Width, Page.Height))
                 Assert.True(HasInk(Page, New Rectangle(100, PageHeight - 100 + 31, 600, 16)))
@@ -136,9 +136,24 @@ Public Class GridTests
                 Next
                 ' The printer stand-in wrote the page as a PDF, in the same orientation.
                 Assert.Contains("无菌物品收发汇总表", CStr(Result(1)))
-                Dim Size = CStr(Result(2)).Split(" "c).Where(Function(w) IsNumeric(w)).Select(Function(w) CDbl(w)).ToArray
+                Dim Size = CStr(Result(2)).Split(ControlChars.Lf).First(Function(l) l.StartsWith("Page size")).Split(" "c).Where(Function(w) IsNumeric(w)).Select(Function(w) CDbl(w)).ToArray
                 Assert.Equal(Landscape, Size(0) > Size(1))
             Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ALongReportPrintsOnMorePages()
+        Using S As New Session
+            Dim Frm = CType(S.Main.DoMod(1005), FrmPPSumFid2)
+            Frm.Grid.DataSourceWebserviceArray = Enumerable.Range(1, 43).Select(Function(i) New AppWS.BagRecSumFid2Rec With {.科室 = "科" & i, .物品名称 = "包", .单价 = 1, .数量 = i, .金额 = i}).ToArray
+            Dim Pages = CType(Print(Sub() Frm.CmdPrint.PerformClick())(0), Bitmap())
+            Assert.Equal(2, Pages.Length)
+            ' The second page starts again with the header row, then the rows that did not fit.
+            Dim Width = Frm.Grid.Columns.Cast(Of DataGridViewColumn).Sum(Function(c) c.Width)
+            Assert.True(HasInk(Pages(1), New Rectangle(103, 103, Width - 6, 27)))
+            Assert.True(HasInk(Pages(1), New Rectangle(103, 100 + 33 + 3, Width - 6, 16)))
+            Assert.False(HasInk(Pages(1), New Rectangle(103, 100 + 33 + 22 * 5 + 3, Width - 6, 16)))
         End Using
     End Sub
 
