@@ -1,11 +1,7 @@
 ' Jobs 1 to 3: 物品包配置, 科室（中转箱）配置 and 修改我的密码, opened as FrmMain opens them.
 Public Class ConfigTests
-    Private Shared Function Ids(ByVal Grid As xGrid) As String()
-        Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ID").Value.ToString).ToArray
-    End Function
-
     Private Shared Sub SelectId(ByVal Grid As xGrid, ByVal Id As Integer)
-        Session.SelectRow(Grid, Array.IndexOf(Ids(Grid), Id.ToString))
+        Session.SelectRow(Grid, Array.IndexOf(Session.Column(Grid, "ID"), Id.ToString))
     End Sub
 
     <Fact>
@@ -27,22 +23,22 @@ Public Class ConfigTests
 
             SelectId(Frm.Grid, 6)
             Frm.置顶ToolStripMenuItem.PerformClick()
-            Assert.Equal({"6", "1", "2", "3", "4"}, Ids(Frm.Grid))
+            Assert.Equal({"6", "1", "2", "3", "4"}, Session.Column(Frm.Grid, "ID"))
             SelectId(Frm.Grid, 2)
             Frm.上移ToolStripMenuItem.PerformClick()
-            Assert.Equal({"6", "2", "1", "3", "4"}, Ids(Frm.Grid))
+            Assert.Equal({"6", "2", "1", "3", "4"}, Session.Column(Frm.Grid, "ID"))
             SelectId(Frm.Grid, 6)
             Frm.下移ToolStripMenuItem.PerformClick()
-            Assert.Equal({"2", "6", "1", "3", "4"}, Ids(Frm.Grid))
+            Assert.Equal({"2", "6", "1", "3", "4"}, Session.Column(Frm.Grid, "ID"))
             SelectId(Frm.Grid, 2)
             Frm.置底ToolStripMenuItem.PerformClick()
-            Assert.Equal({"6", "1", "3", "4", "2"}, Ids(Frm.Grid))
+            Assert.Equal({"6", "1", "3", "4", "2"}, Session.Column(Frm.Grid, "ID"))
 
             SelectId(Frm.Grid, 3)
             Using New UserAnswers(UserAnswers.Press("OK"))
                 Frm.CmdDel.PerformClick()
             End Using
-            Assert.Equal({"6", "1", "4", "2"}, Ids(Frm.Grid))
+            Assert.Equal({"6", "1", "4", "2"}, Session.Column(Frm.Grid, "ID"))
         End Using
     End Sub
 

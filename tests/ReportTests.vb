@@ -1,9 +1,5 @@
 ' Jobs 4 and 5: 无菌物品收发明细表 and 无菌物品收发汇总表, opened as FrmMain opens them.
 Public Class ReportTests
-    Private Shared Function Column(ByVal Grid As xGrid, ByVal Name As String) As String()
-        Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(Name).FormattedValue.ToString).ToArray
-    End Function
-
     Private Shared Function Menu(ByVal Frm As FrmPP, ByVal Text As String) As ToolStripItem
         Return Frm.CmdOpt.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = Text)
     End Function
@@ -13,10 +9,10 @@ Public Class ReportTests
         Using S As New Session
             Dim Frm = CType(S.Main.DoMod(1004), FrmPPRec)
             ' The first department (洁:ICU), today.
-            Assert.Equal({"1", "2"}, Column(Frm.Grid, "ID"))
-            Assert.Equal({Today.ToString("yyyy-MM-dd") & " 08:30:00", Today.ToString("yyyy-MM-dd") & " 09:15:00"}, Column(Frm.Grid, "时间"))
-            Assert.Equal({"换药包", "缝合包"}, Column(Frm.Grid, "包名"))
-            Assert.Equal({"37.50", "50.00"}, Column(Frm.Grid, "金额"))
+            Assert.Equal({"1", "2"}, Session.Column(Frm.Grid, "ID"))
+            Assert.Equal({Today.ToString("yyyy-MM-dd") & " 08:30:00", Today.ToString("yyyy-MM-dd") & " 09:15:00"}, Session.Column(Frm.Grid, "时间"))
+            Assert.Equal({"换药包", "缝合包"}, Session.Column(Frm.Grid, "包名"))
+            Assert.Equal({"37.50", "50.00"}, Session.Column(Frm.Grid, "金额"))
 
             Session.SelectRow(Frm.Grid, 0)
             Dim Answers As New UserAnswers(UserAnswers.Type("7"), UserAnswers.Press("OK"))
@@ -24,20 +20,20 @@ Public Class ReportTests
                 Menu(Frm, "修改数量...").PerformClick()
             End Using
             Assert.Equal({"数量已改为7"}, Answers.Messages)
-            Assert.Equal({"7", "2"}, Column(Frm.Grid, "数量"))
-            Assert.Equal({"87.50", "50.00"}, Column(Frm.Grid, "金额"))
+            Assert.Equal({"7", "2"}, Session.Column(Frm.Grid, "数量"))
+            Assert.Equal({"87.50", "50.00"}, Session.Column(Frm.Grid, "金额"))
 
             Session.SelectRow(Frm.Grid, 1)
             Using New UserAnswers(UserAnswers.Press("OK"), UserAnswers.Press("OK"))
                 Menu(Frm, "删除记录...").PerformClick()
             End Using
-            Assert.Equal({"1"}, Column(Frm.Grid, "ID"))
+            Assert.Equal({"1"}, Session.Column(Frm.Grid, "ID"))
 
             ' Another department, over the last days.
             Frm.CmbKS.SelectedIndex = 3
             Frm.DTP1.Value = Today.AddDays(-31)
             Frm.CmdRef.PerformClick()
-            Assert.Equal({"6"}, Column(Frm.Grid, "ID"))
+            Assert.Equal({"6"}, Session.Column(Frm.Grid, "ID"))
         End Using
     End Sub
 
@@ -47,7 +43,7 @@ Public Class ReportTests
             Dim Frm = CType(S.Main.DoMod(1004), FrmPPRec)
             Frm.Grid.ClearSelection()
             Menu(Frm, "删除记录...").PerformClick()
-            Assert.Equal({"1", "2"}, Column(Frm.Grid, "ID"))
+            Assert.Equal({"1", "2"}, Session.Column(Frm.Grid, "ID"))
 
             Session.SelectRow(Frm.Grid, 0)
             Dim Answers As New UserAnswers(UserAnswers.Type("x"), UserAnswers.Press("OK"))

@@ -39,6 +39,11 @@ Public Class Session
         Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", Cols.Select(Function(c) r.Cells(c.Index).FormattedValue.ToString))).ToList
     End Function
 
+    ' One column's formatted text, row by row.
+    Public Shared Function Column(ByVal Grid As xGrid, ByVal Name As String) As String()
+        Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(Name).FormattedValue.ToString).ToArray
+    End Function
+
     Public Shared Sub SelectRow(ByVal Grid As xGrid, ByVal Index As Integer)
         Grid.ClearSelection()
         Grid.Rows(Index).Selected = True
@@ -46,14 +51,7 @@ Public Class Session
 
     ' Calls a protected On... method of a control, as the toolkit does on a user's click.
     Public Shared Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As EventArgs)
-        Dim T = Target.GetType
-        Dim M As MethodInfo = Nothing
-        While M Is Nothing
-            M = T.GetMethod(Method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {Args.GetType}, Nothing)
-            If M Is Nothing Then M = T.GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic).FirstOrDefault(Function(x) x.Name = Method AndAlso x.GetParameters.Length = 1 AndAlso x.GetParameters()(0).ParameterType.IsInstanceOfType(Args))
-            T = T.BaseType
-        End While
-        M.Invoke(Target, {Args})
+        Target.GetType.GetMethod(Method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {Args.GetType}, Nothing).Invoke(Target, {Args})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
