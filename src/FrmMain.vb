@@ -69,6 +69,7 @@ Public Class FrmMain
                 Case 1003
                     frm = New FrmChangePassword
                     frm.ShowDialog()
+                    frm.Dispose()
                 Case 1004
                     frm = DB.ShowForm(New FrmPPRec)
 

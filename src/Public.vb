@@ -285,6 +285,7 @@ Public Class ClsPublic
         Dim tmpV As String = Obj.Text
         Dim ValueInt As Integer
         Dim ValueDec As Decimal
+        If CanTextNull = EnTextNull.CanNullText AndAlso String.IsNullOrEmpty(tmpV) Then Exit Sub
 
         Select Case ValueType
             Case EnTextValueType.TextValue
@@ -370,7 +371,7 @@ Public Class ClsPublic
 
     Private ReadOnly Property m3DesCls() As Simple3Des
         Get
-            Return New Simple3Des("YOUR_3DES_KEY")
+            Return New Simple3Des(My.Settings.Des3Key)
         End Get
     End Property
 
@@ -398,10 +399,11 @@ Public Class ClsPublic
         sResult = Replace(sResult, "零拾", "零")
         sResult = Replace(sResult, "零佰", "零")
         sResult = Replace(sResult, "零仟", "零")
-        sResult = Replace(sResult, "零万", "零")
         While InStr(sResult, "零零") > 0
             sResult = Replace(sResult, "零零", "零")
         End While
+        sResult = Replace(sResult, "零万", "万")
+        sResult = Replace(sResult, "亿万", "亿")
         sResult = Replace(sResult, "零圆", "圆")
         If Not Right(sResult, 1) = "分" Then sResult += "整"
         Return sResult

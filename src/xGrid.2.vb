@@ -26,6 +26,8 @@ Partial Public Class xGrid
                          BeginAndEndDatetime As String,
                          Optional ByVal isDefPrinter As Boolean = True,
                          Optional ByVal Landscape As Boolean = False)
+            Dim PrintDial As New PrintDialog
+            Dim PrvDialog = New PrintPreviewDialog
             Try
 
                 Me.grid = grid
@@ -60,7 +62,6 @@ Partial Public Class xGrid
                 PrintTitle = Title
                 RowsPerPage = 0
                 printDoc.DocumentName = " "
-                Dim PrintDial As New PrintDialog
                 PrintDial.PrintToFile = False
                 PrintDial.Document = printDoc
                 PrintDial.UseEXDialog = True
@@ -68,7 +69,6 @@ Partial Public Class xGrid
                 If Not isDefPrinter Then
                     If PrintDial.ShowDialog <> System.Windows.Forms.DialogResult.OK Then Exit Sub
                 End If
-                Dim PrvDialog = New PrintPreviewDialog
 
                 PrvDialog.WindowState = FormWindowState.Maximized
                 PrvDialog.Document = printDoc
@@ -86,6 +86,8 @@ Partial Public Class xGrid
             Catch ex As Exception
                 MsgBox("出错:" & ex.Message, MsgBoxStyle.Information)
             Finally
+                PrvDialog.Dispose()
+                PrintDial.Dispose()
             End Try
         End Sub
         Private Sub PrintGridDoc_BeginPrint(ByVal sender As Object, ByVal e As Drawing.Printing.PrintEventArgs)
@@ -152,10 +154,10 @@ Partial Public Class xGrid
                             Dim HeadNum = 0
                             For Each GridCol As DataGridViewColumn In gridDispCols
                                 If GridCol.Visible Then
-                                    e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(ColumnLefts(HeadNum), NTopMargin, ColumnWidths(HeadNum), HeaderHeight))
+                                    e.Graphics.FillRectangle(Brushes.LightGray, New Rectangle(ColumnLefts(HeadNum), NTopMargin, ColumnWidths(HeadNum), HeaderHeight))
                                     e.Graphics.DrawRectangle(Pens.Black, New Rectangle(ColumnLefts(HeadNum), NTopMargin, ColumnWidths(HeadNum), HeaderHeight))
                                     StrFormat.Alignment = StringAlignment.Center
-                                    e.Graphics.DrawString(GridCol.HeaderText, New Font(f3, FontStyle.Bold), New SolidBrush(Drawing.Color.Black), New RectangleF(ColumnLefts(HeadNum), NTopMargin, ColumnWidths(HeadNum), HeaderHeight), StrFormat)
+                                    e.Graphics.DrawString(GridCol.HeaderText, New Font(f3, FontStyle.Bold), Brushes.Black, New RectangleF(ColumnLefts(HeadNum), NTopMargin, ColumnWidths(HeadNum), HeaderHeight), StrFormat)
                                     HeadNum += 1
                                 End If
                             Next
@@ -177,7 +179,7 @@ Partial Public Class xGrid
                                 Case Else
                                     StrFormat.Alignment = StringAlignment.Near
                             End Select
-                            e.Graphics.DrawString(GridCell.FormattedValue.ToString, f1, New SolidBrush(Drawing.Color.Black), New RectangleF(ColumnLefts(mNum), NTopMargin, ColumnWidths(mNum), CellHeight), StrFormat)
+                            e.Graphics.DrawString(GridCell.FormattedValue.ToString, f1, Brushes.Black, New RectangleF(ColumnLefts(mNum), NTopMargin, ColumnWidths(mNum), CellHeight), StrFormat)
 
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(ColumnLefts(mNum), NTopMargin, ColumnWidths(mNum), CellHeight))
                             mNum += 1
@@ -193,6 +195,10 @@ Partial Public Class xGrid
                 printDoc.DocumentName = PrintTitle
             Catch ex As Exception
                 MsgBox("出错:" & ex.Message, MsgBoxStyle.Information)
+            Finally
+                f1.Dispose()
+                f2.Dispose()
+                f3.Dispose()
             End Try
         End Sub
         Private Sub DrawGridFooter(ByVal e As Drawing.Printing.PrintPageEventArgs, ByVal RowsPerPage As Integer)
@@ -201,6 +207,7 @@ Partial Public Class xGrid
             NumTotal = grid.Rows.Count
             Dim FooterText As String = " 第 " & PageNo.ToString() & " 页 共 " & Math.Ceiling(NumTotal / RowsPerPage).ToString() & " 页        打印时间:" & mNowDate.ToString("yyyy-MM-dd HH:mm:ss")
             e.Graphics.DrawString(FooterText, f3, Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - e.Graphics.MeasureString(FooterText, f3, e.MarginBounds.Width).Width) / 2, e.MarginBounds.Top + e.MarginBounds.Height + 31)
+            f3.Dispose()
         End Sub
     End Class
 End Class

@@ -46,7 +46,8 @@ Partial Public Class xGrid
         mMouseClickColumn.DefaultCellStyle.Format = ""
     End Sub
     Private Sub MnuColumnDefFormat() '自定义样式
-        mMouseClickColumn.DefaultCellStyle.Format = InputBox("请输入样式名称:", "显示样式", "")
+        Dim NewFormat As String = InputBox("请输入样式名称:", "显示样式", "")
+        If Not NewFormat = "" Then mMouseClickColumn.DefaultCellStyle.Format = NewFormat
     End Sub
     Private Sub MnuColHide() '右弹菜单"隐藏"事件
         mMouseClickColumn.Visible = False

@@ -38,10 +38,21 @@ Partial Public Class xGrid
     Public Sub DataSourceWebserviceZIPByteArray(Value As Byte())
         Dim ms As New MemoryStream(BP.UnZip(Value))
         Dim bf As New BinaryFormatter()
+        bf.Binder = New DataTableBinder
         Dim t = DirectCast(bf.Deserialize(ms), DataTable)
         Me.DataSource = t
         mDataSourceWebserviceZIPByteArray = Value
     End Sub
+    '只允许读出DataTable及其序列化所用的类型，其他类型拒绝
+    Private Class DataTableBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Private Shared ReadOnly TypeNames As String() = {"System.Data.DataTable", "System.Data.SerializationFormat", "System.Data.MappingType", "System.Data.DataSetDateTime", "System.Data.PropertyCollection",
+            "System.Version", "System.UnitySerializationHolder", "System.Collections.ArrayList", "System.Collections.BitArray", "System.Collections.Hashtable"}
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            If Array.IndexOf(TypeNames, typeName) < 0 Then Throw New System.Runtime.Serialization.SerializationException("不允许的类型:" & typeName)
+            Return Nothing
+        End Function
+    End Class
 
     Public Property DataRefreshing As Boolean = False
     Public Overloads Property DataSource As Object
@@ -153,9 +164,11 @@ Partial Public Class xGrid
         End Try
     End Sub
     Public Sub OpenFromExcel(FileName As String)
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim xlBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
         Try
-            Dim xlApp = New Microsoft.Office.Interop.Excel.Application()
-            Dim xlBook = xlApp.Workbooks.Open(FileName)
+            xlApp = New Microsoft.Office.Interop.Excel.Application()
+            xlBook = xlApp.Workbooks.Open(FileName)
             Dim mSheetName As String = ""
             Dim isTitle As Boolean
             If Not GetSheetName(xlBook.Sheets, mSheetName, isTitle) Then Exit Sub
@@ -191,11 +204,11 @@ Partial Public Class xGrid
                 Next
                 JinDuTiaoValue(a)
             Next
-            xlBook.Close(False)
-            xlApp.Quit()
         Catch ex As Exception
             MsgBox("出错:" & ex.Message, MsgBoxStyle.Information)
         Finally
+            If Not xlBook Is Nothing Then xlBook.Close(False)
+            If Not xlApp Is Nothing Then xlApp.Quit()
             JinDuTiaoEnd()
         End Try
     End Sub
@@ -536,6 +549,7 @@ Partial Public Class xGrid
         End If
         Dim mOutInt As Integer
         Dim numOut As Integer
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Cursor = Cursors.WaitCursor
             JinDuTiaoBegin(Rows.Count)
@@ -576,7 +590,7 @@ Partial Public Class xGrid
 
 
 
-            Dim xlApp As New Microsoft.Office.Interop.Excel.Application
+            xlApp = New Microsoft.Office.Interop.Excel.Application
             Dim xlBook As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Add()
             Dim Mysheet1 As Microsoft.Office.Interop.Excel.Worksheet = CType(xlBook.Worksheets("sheet1"), Microsoft.Office.Interop.Excel.Worksheet)
             numOut = 0
@@ -619,24 +633,26 @@ Partial Public Class xGrid
                         Mysheet1.PrintPreview()
                     Case EnOutToExcelType.SaveToFile
                         xlApp.Visible = True
-                        xlApp.SaveWorkspace(OutFileName)
+                        xlBook.SaveAs(OutFileName)
                     Case EnOutToExcelType.SaveToFileAndClose
-                        xlApp.SaveWorkspace(OutFileName)
+                        xlBook.SaveAs(OutFileName)
                         xlBook.Close()
                         xlApp.Application.Quit()
                         xlApp.Quit()
                     Case EnOutToExcelType.SaveAndPrintAndClose
-                        xlApp.SaveWorkspace(OutFileName)
+                        xlBook.SaveAs(OutFileName)
                         xlBook.PrintOutEx()
                         xlBook.Close()
                         xlApp.Application.Quit()
                         xlApp.Quit()
                 End Select
             Catch ex1 As Exception
+                Throw
             End Try
 
             Return ""
         Catch ex As Exception
+            If Not xlApp Is Nothing Then xlApp.Quit()
             Return "出错:" & ex.Message
         Finally
             Cursor = Cursors.Default
@@ -751,7 +767,8 @@ Partial Public Class xGrid
             If Rows.Count < 1 Then Return SumTable
             Dim alist As New List(Of String)
             For Each r As DataGridViewRow In Me.Rows
-                alist.Add(r.Cells(ColumnName).Value.ToString)
+                If r.IsNewRow Then Continue For
+                alist.Add(Convert.ToString(r.Cells(ColumnName).Value))
             Next
 
             '查询列表，按指定成员分组，输出并排序
@@ -778,10 +795,12 @@ Partial Public Class xGrid
         Return True
     End Function
     Public Function ShowDeletesSure() As Boolean    '批量删除弹窗确定
+        If Me.SelRows Is Nothing Then Return False
         If MsgBox("你确定删除" & Me.SelRows.Count & "条记录?", MsgBoxStyle.OkCancel + MsgBoxStyle.Information, "确定批量删除") <> MsgBoxResult.Ok Then Return False
         Return True
     End Function
     Public Function ShowChangesSure() As Boolean    '批量变更，弹窗确定
+        If Me.SelRows Is Nothing Then Return False
         If MsgBox("你确定批量变更" & Me.SelRows.Count & "条记录?", MsgBoxStyle.OkCancel + MsgBoxStyle.Information, "确定批量变更") <> MsgBoxResult.Ok Then Return False
         Return True
     End Function
@@ -874,7 +893,7 @@ Partial Public Class xGrid
         AddColRightMenu_ShaiXuan()
         AddColRightMenu("修改名称(&N)...", AddressOf BeginEditColumnHeaderText)
         If Not mMouseClickColumn.HeaderText = mMouseClickColumn.Name Then
-            AddColRightMenu("恢复为原名称:" & mMouseClickColumn.HeaderText, AddressOf MovewColumnHeaderText)
+            AddColRightMenu("恢复为原名称:" & mMouseClickColumn.Name, AddressOf MovewColumnHeaderText)
         End If
 
         AddColRightMenu("两位小数并右对齐(&L)", AddressOf MnuColumn2intR)

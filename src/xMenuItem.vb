@@ -110,6 +110,9 @@ Public Class xMenuItem
             ' give 27 + 72 = 99.
             Me.Height = 27 + Me.mLstItem.Count * 24
             Me.PicTitle.Image = My.Resources.img_down
+            For Each OldLab As Control In Me.PanWork.Controls.Cast(Of Control).ToList
+                OldLab.Dispose()
+            Next
             Me.PanWork.Controls.Clear()
             Dim i As Integer = 1
             For Each item In Me.mLstItem

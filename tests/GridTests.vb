@@ -53,6 +53,11 @@ Public Class GridTests
             Next
             ' The grid's right-click 导出到Excel writes the same.
             Assert.Equal(Lines, Export(Sub() Item(CellMenu(Frm.Grid, 0, 0).Items, "导出到Excel").PerformClick()))
+            ' Saved to a file, the workbook holds the same; a file that can't be written is an error.
+            Dim Saved = IO.Path.GetTempFileName
+            Assert.Equal("", Frm.Grid.OutToExcel("明细", "", xGrid.EnOutToExcelType.SaveToFileAndClose, Saved, False))
+            Assert.Equal(Lines, IO.File.ReadAllLines(Saved))
+            Assert.StartsWith("出错:", Frm.Grid.OutToExcel("明细", "", xGrid.EnOutToExcelType.SaveToFileAndClose, IO.Path.Combine(Saved, "x.xls"), False))
 
             Frm.DTP1.Value = Today.AddDays(10)
             Frm.DTP2.Value = Today.AddDays(10)
@@ -158,6 +163,27 @@ Public Class GridTests
     End Sub
 
     <Fact>
+    Public Sub RowHelpersWithoutASelectionOrAValue()
+        Using S As New Session
+            Dim Grid = CType(S.Main.DoMod(1004), FrmPPRec).Grid
+            Grid.ClearSelection()
+            Dim Answers As New UserAnswers(UserAnswers.Press("OK"))
+            Using Answers
+                Assert.False(Grid.ShowDeletesSure())
+            End Using
+            Assert.Equal({"没有选择记录!"}, Answers.Messages)
+        End Using
+        ' Empty cells count as an empty item; the new-row placeholder is no record.
+        Dim Plain As New xGrid
+        Plain.Columns.Add("项", "项")
+        Plain.Rows.Add("a")
+        Plain.Rows.Add("a")
+        Plain.Rows.Add()
+        Dim Sum = Plain.ColumnRowSum("项")
+        Assert.Equal({"|1", "a|2", "合计|3"}, Sum.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray)
+    End Sub
+
+    <Fact>
     Public Sub CellMenuCopiesTheCellRowColumnAndTable()
         Using S As New Session
             Dim Frm = CType(S.Main.DoMod(1005), FrmPPSumFid2)
@@ -183,7 +209,7 @@ Public Class GridTests
                 Item(HeaderMenu(Grid, "包名").Items, "修改名称(&N)...").PerformClick()
             End Using
             Assert.Equal("物品", Grid.Columns("包名").HeaderText)
-            Item(HeaderMenu(Grid, "包名").Items, "恢复为原名称:物品").PerformClick()
+            Item(HeaderMenu(Grid, "包名").Items, "恢复为原名称:包名").PerformClick()
             Assert.Equal("包名", Grid.Columns("包名").HeaderText)
 
             Item(HeaderMenu(Grid, "时间").Items, "显示格式(&F)", "仅日期(&D)").PerformClick()

@@ -17,6 +17,23 @@ Public Class RuleTests
         Assert.Equal("壹仟贰佰叁拾肆圆伍角陆分", DB.BP.NMoneyToSMoney(1234.56D))
         Assert.Equal("壹佰圆整", DB.BP.NMoneyToSMoney(100D))
         Assert.Equal("壹仟零伍圆整", DB.BP.NMoneyToSMoney(1005D))
+        Assert.Equal("壹拾万圆整", DB.BP.NMoneyToSMoney(100000D))
+        Assert.Equal("壹仟万圆整", DB.BP.NMoneyToSMoney(10000000D))
+        Assert.Equal("壹亿圆整", DB.BP.NMoneyToSMoney(100000000D))
+        Assert.Equal("壹万零伍拾圆整", DB.BP.NMoneyToSMoney(10050D))
+    End Sub
+
+    <Fact>
+    Public Sub Des3TakesItsKeyFromTheSettings()
+        Dim Sealed = DB.BP.Des3("存包柜")
+        Assert.Equal("存包柜", DB.BP.UnDes3(Sealed))
+        evnoRia.My.MySettings.Default("Des3Key") = "另一个密钥"
+        Try
+            Assert.NotEqual(Sealed, DB.BP.Des3("存包柜"))
+        Finally
+            evnoRia.My.MySettings.Default.Reload()
+        End Try
+        Assert.Equal(Sealed, DB.BP.Des3("存包柜"))
     End Sub
 
     <Fact>

@@ -23,6 +23,14 @@ Namespace My
                 Return CType(Me("evnoRia_AppWS_wxBoxService"), String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("YOUR_3DES_KEY")>  _
+        Public ReadOnly Property Des3Key() As String
+            Get
+                Return CType(Me("Des3Key"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -2,7 +2,7 @@
 ' It has only the members the client's xGrid calls (OutToExcel, OpenFromExcel). It keeps the
 ' cells it is given; "showing" Excel (Visible = True) writes the first sheet as tab-separated
 ' lines to a text file in the temp folder and prints that file's path on standard output.
-' SaveWorkspace writes the same lines to the given file, and Workbooks.Open reads such a file
+' Workbook.SaveAs writes the same lines to the given file, and Workbooks.Open reads such a file
 ' back into Sheet1. PageSetup, PrintPreview and PrintOutEx keep what they are given and do
 ' nothing more.
 Namespace Microsoft.Office.Interop.Excel
@@ -38,15 +38,11 @@ Namespace Microsoft.Office.Interop.Excel
                 mVisible = value
                 If value Then
                     Dim FileName = IO.Path.Combine(IO.Path.GetTempPath(), "excel-" & Guid.NewGuid.ToString("N") & ".txt")
-                    SaveWorkspace(FileName)
+                    Workbooks.Item(1).SaveAs(FileName)
                     Console.WriteLine(FileName)
                 End If
             End Set
         End Property
-
-        Public Sub SaveWorkspace(ByVal Filename As String)
-            IO.File.WriteAllLines(Filename, Workbooks.Item(1).Sheets.Item(1).Cells.ToLines())
-        End Sub
 
         Public Sub Quit()
         End Sub
@@ -98,6 +94,10 @@ Namespace Microsoft.Office.Interop.Excel
 
         Public Sub New()
             Sheets.Add(New Worksheet With {.Name = "Sheet1"})
+        End Sub
+
+        Public Sub SaveAs(ByVal Filename As Object)
+            IO.File.WriteAllLines(CStr(Filename), Sheets.Item(1).Cells.ToLines())
         End Sub
 
         Public Sub PrintOutEx()
