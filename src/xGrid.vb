@@ -700,7 +700,7 @@ Partial Public Class xGrid
     End Property
     Default Public Overloads ReadOnly Property Item(ShowErrMsg As Boolean) As DataGridViewRow   '同SelectedRow，ShowErrMsg控制没有选择时是否提示
         Get
-            If ShowErrMsg AndAlso Me.SelectedRows.Count < 1 Then MsgBox("没有选择记录!", MsgBoxStyle.Information)
+            If SelRows(ShowErrMsg) Is Nothing Then Return Nothing
             Return SelectedRow
         End Get
     End Property
