@@ -25,12 +25,12 @@ Partial Class FrmKS
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.CmdRef = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
-        Me.CmdEdit = New System.Windows.Forms.ToolStripButton()
+        Me.CmdDisable = New System.Windows.Forms.ToolStripButton()
         Me.CmdOptLine = New System.Windows.Forms.ToolStripSeparator()
         Me.CmdExit = New System.Windows.Forms.ToolStripButton()
         Me.LabCount = New System.Windows.Forms.ToolStripLabel()
-        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
-        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton()
+        Me.CmdEnable = New System.Windows.Forms.ToolStripButton()
+        Me.CmdRename = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.Grid = New evnoRia.xGrid()
         Me.ToolStrip1.SuspendLayout()
@@ -39,7 +39,7 @@ Partial Class FrmKS
         '
         'ToolStrip1
         '
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdRef, Me.ToolStripSeparator2, Me.ToolStripButton2, Me.ToolStripSeparator1, Me.CmdEdit, Me.ToolStripButton1, Me.CmdOptLine, Me.CmdExit, Me.LabCount})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CmdRef, Me.ToolStripSeparator2, Me.CmdRename, Me.ToolStripSeparator1, Me.CmdDisable, Me.CmdEnable, Me.CmdOptLine, Me.CmdExit, Me.LabCount})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(939, 56)
@@ -61,15 +61,15 @@ Partial Class FrmKS
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 56)
         '
-        'CmdEdit
+        'CmdDisable
         '
-        Me.CmdEdit.Image = My.Resources.Resources.pngEdit
-        Me.CmdEdit.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.CmdEdit.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.CmdEdit.Name = "CmdEdit"
-        Me.CmdEdit.Size = New System.Drawing.Size(52, 53)
-        Me.CmdEdit.Text = "  停用  "
-        Me.CmdEdit.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.CmdDisable.Image = My.Resources.Resources.pngEdit
+        Me.CmdDisable.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.CmdDisable.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.CmdDisable.Name = "CmdDisable"
+        Me.CmdDisable.Size = New System.Drawing.Size(52, 53)
+        Me.CmdDisable.Text = "  停用  "
+        Me.CmdDisable.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'CmdOptLine
         '
@@ -96,25 +96,25 @@ Partial Class FrmKS
         Me.LabCount.Text = "记录数:0"
         Me.LabCount.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'ToolStripButton1
+        'CmdEnable
         '
-        Me.ToolStripButton1.Image = My.Resources.Resources.pngEdit
-        Me.ToolStripButton1.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Size = New System.Drawing.Size(52, 53)
-        Me.ToolStripButton1.Text = "  启用  "
-        Me.ToolStripButton1.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.CmdEnable.Image = My.Resources.Resources.pngEdit
+        Me.CmdEnable.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.CmdEnable.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.CmdEnable.Name = "CmdEnable"
+        Me.CmdEnable.Size = New System.Drawing.Size(52, 53)
+        Me.CmdEnable.Text = "  启用  "
+        Me.CmdEnable.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
-        'ToolStripButton2
+        'CmdRename
         '
-        Me.ToolStripButton2.Image = My.Resources.Resources.pngEdit
-        Me.ToolStripButton2.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.ToolStripButton2.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton2.Name = "ToolStripButton2"
-        Me.ToolStripButton2.Size = New System.Drawing.Size(60, 53)
-        Me.ToolStripButton2.Text = "名称编辑"
-        Me.ToolStripButton2.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.CmdRename.Image = My.Resources.Resources.pngEdit
+        Me.CmdRename.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.CmdRename.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.CmdRename.Name = "CmdRename"
+        Me.CmdRename.Size = New System.Drawing.Size(60, 53)
+        Me.CmdRename.Text = "名称编辑"
+        Me.CmdRename.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'ToolStripSeparator1
         '
@@ -171,12 +171,12 @@ Partial Class FrmKS
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
     Friend WithEvents CmdRef As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents CmdEdit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CmdDisable As System.Windows.Forms.ToolStripButton
     Friend WithEvents CmdOptLine As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents CmdExit As System.Windows.Forms.ToolStripButton
     Friend WithEvents LabCount As System.Windows.Forms.ToolStripLabel
     Friend WithEvents Grid As xGrid
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CmdEnable As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CmdRename As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
 End Class

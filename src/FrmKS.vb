@@ -31,7 +31,7 @@ Public Class FrmKS
             MsgBox("出错:" & ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
-    Private Sub CmdEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdEdit.Click
+    Private Sub CmdDisable_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdDisable.Click
         Try
             If Grid.SelRow Is Nothing Then Exit Sub
 
@@ -47,7 +47,7 @@ Public Class FrmKS
         End Try
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub CmdEnable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdEnable.Click
         Try
             If Grid.SelRow Is Nothing Then Exit Sub
 
@@ -61,7 +61,7 @@ Public Class FrmKS
         End Try
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
+    Private Sub CmdRename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdRename.Click
         Try
             If Grid.SelRow Is Nothing Then Exit Sub
 

@@ -77,14 +77,14 @@ Public Class ConfigTests
             Assert.Equal({"1|ICU|True|False", "2|ICU|False|False", "3|外科|True|False", "4|外科|False|False", "5|内科|True|True"}, Session.Rows(Frm.Grid))
 
             Session.SelectRow(Frm.Grid, 1)
-            Frm.CmdEdit.PerformClick()
+            Frm.CmdDisable.PerformClick()
             Assert.Equal("2|ICU|False|True", Session.Rows(Frm.Grid)(1))
             Session.SelectRow(Frm.Grid, 4)
-            Frm.ToolStripButton1.PerformClick()
+            Frm.CmdEnable.PerformClick()
             Assert.Equal("5|内科|True|False", Session.Rows(Frm.Grid)(4))
             Session.SelectRow(Frm.Grid, 0)
             Using New UserAnswers(UserAnswers.Type("重症监护室"))
-                Frm.ToolStripButton2.PerformClick()
+                Frm.CmdRename.PerformClick()
             End Using
             Assert.Equal("1|重症监护室|True|False", Session.Rows(Frm.Grid)(0))
         End Using
