@@ -104,10 +104,10 @@ Public Class ClsDB
     Public Property ShellWebServiceLastMsg As String = ""
 
     Public Sub ExecCommandArgs(ByVal CommandArgs As ReadOnlyCollection(Of String))
-        Dim vs2 As String
-        For Each vs2 In CommandArgs
+        Dim Arg As String
+        For Each Arg In CommandArgs
             ' Exact, case-sensitive match; no argument turns debug back off.
-            If vs2 = "/isDebug" Then isDebug = True
+            If Arg = "/isDebug" Then isDebug = True
         Next
     End Sub
 End Class

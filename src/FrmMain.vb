@@ -44,7 +44,7 @@ Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub AddMenus1(ByVal sender As Object, ByVal e As AddMenusEventArgs) Handles Me.AddMenus
+    Private Sub FrmMain_AddMenus(ByVal sender As Object, ByVal e As AddMenusEventArgs) Handles Me.AddMenus
         LeftMenuAdd("系统配置")
         LeftMenuItemAdd("物品包配置", 1001)
         LeftMenuItemAdd("科室（中转箱）配置", 1002)
@@ -53,7 +53,7 @@ Public Class FrmMain
         LeftMenuItemAdd("无菌物品收发明细表", 1004)
         LeftMenuItemAdd("无菌物品收发汇总表", 1005)
     End Sub
-    Private Sub aDoMod1(ByVal sender As Object, ByVal e As DoModEventArgs) Handles Me.aDoMod
+    Private Sub FrmMain_aDoMod(ByVal sender As Object, ByVal e As DoModEventArgs) Handles Me.aDoMod
         DoMod(e.ModIndex)
     End Sub
 

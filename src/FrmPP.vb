@@ -60,19 +60,19 @@ Public Class FrmPP
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function AddOptMenu(ByVal MenuText As String, ByVal MenuHandler As System.EventHandler) As System.Windows.Forms.ToolStripMenuItem
-        Dim MnueTmp As System.Windows.Forms.ToolStripMenuItem = Nothing
+        Dim MnuTmp As System.Windows.Forms.ToolStripMenuItem = Nothing
 
-        MnueTmp = Me.CmdOpt.DropDownItems.Add(MenuText)
-        AddHandler MnueTmp.Click, Sub(sender, e)
+        MnuTmp = Me.CmdOpt.DropDownItems.Add(MenuText)
+        AddHandler MnuTmp.Click, Sub(sender, e)
                                       Try
                                           ' The handler receives the menu item as sender. Its
                                           ' exceptions are shown in a message box, not passed on.
-                                          MenuHandler.Invoke(MnueTmp, New System.EventArgs)
+                                          MenuHandler.Invoke(MnuTmp, New System.EventArgs)
                                       Catch ex As Exception
                                           MsgBox("出错:" & ex.Message, vbInformation)
                                       End Try
                                   End Sub
-        Return MnueTmp
+        Return MnuTmp
     End Function
     ''' <summary>
     ''' 添加必须有选定行的菜单（没有选定行不能点）
@@ -82,22 +82,22 @@ Public Class FrmPP
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function AddOptMenuMustSelRow(ByVal MenuText As String, ByVal MenuHandler As System.EventHandler) As System.Windows.Forms.ToolStripMenuItem
-        Dim MnueTmp As System.Windows.Forms.ToolStripMenuItem = Nothing
+        Dim MnuTmp As System.Windows.Forms.ToolStripMenuItem = Nothing
 
-        MnueTmp = Me.CmdOpt.DropDownItems.Add(MenuText)
-        AddHandler MnueTmp.Click, Sub(sender, e)
+        MnuTmp = Me.CmdOpt.DropDownItems.Add(MenuText)
+        AddHandler MnuTmp.Click, Sub(sender, e)
                                       Try
                                           ' With no selected row the click does nothing and shows
                                           ' no message.
                                           If Grid.SelectedRowDataTable(True) Is Nothing Then
                                               Exit Sub
                                           End If
-                                          MenuHandler.Invoke(MnueTmp, New System.EventArgs)
+                                          MenuHandler.Invoke(MnuTmp, New System.EventArgs)
                                       Catch ex As Exception
                                           MsgBox("出错:" & ex.Message, vbInformation)
                                       End Try
                                   End Sub
-        Return MnueTmp
+        Return MnuTmp
     End Function
     Public Event aLoad(ByVal sender As Object, ByVal e As System.EventArgs)
     Public Event aRef(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -141,7 +141,7 @@ Public Class FrmPP
     ''' count check so menus added there keep the option button visible. Any failure disables
     ''' refresh, and the grid's right-click refresh follows it.
     ''' </summary>
-    Private Sub FrmListDot_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmPP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Me.DTP1.Value = ModPublic.DB.BP(Now).BeginDate
             Me.DTP2.Value = ModPublic.DB.BP(Now).EndDate

@@ -13,12 +13,12 @@ Public Class FrmPPRec
     Private Sub ChangeNumber()
         ' The current quantity is prefilled; Cancel or an empty entry exits without calling the
         ' service.
-        Dim U As String = InputBox("请输入新的数量(修改成功后会向科室发送修改信息!):", "修改数量", Grid(True).Cells("数量").Value.ToString)
-        If String.IsNullOrEmpty(U) Then Exit Sub
+        Dim NumberText As String = InputBox("请输入新的数量(修改成功后会向科室发送修改信息!):", "修改数量", Grid(True).Cells("数量").Value.ToString)
+        If String.IsNullOrEmpty(NumberText) Then Exit Sub
         ' An unchanged value sends nothing, so no change notice reaches the department.
-        If Grid(True).Cells("数量").Value.ToString = U Then Exit Sub
+        If Grid(True).Cells("数量").Value.ToString = NumberText Then Exit Sub
         Dim 数量 As Integer
-        If Integer.TryParse(U, 数量) = False Then Throw New Exception("请输入正确的数量:" & U)
+        If Integer.TryParse(NumberText, 数量) = False Then Throw New Exception("请输入正确的数量:" & NumberText)
         Dim R = DB.ShellWebService( _
             DB.Service.BagRecChangeNumber( _
                                DB.UserKey, _

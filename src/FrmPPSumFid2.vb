@@ -20,7 +20,7 @@ Public Class FrmPPSumFid2
             ToInteger(EndDate.ToString("yyyyMMdd")),
             ToInteger(ModPublic.Right(CmbKS.SelectedItem.ToString, 10)))
         Dim DO数据 As New List(Of AppWS.BagRecSumFid2Rec)
-        Dim 上一个签名 = ""
+        Dim 上一个科室 = ""
         Dim 小计 As New AppWS.BagRecSumFid2Rec
         Dim 总计 As New AppWS.BagRecSumFid2Rec
         小计.数量 = 0
@@ -34,7 +34,7 @@ Public Class FrmPPSumFid2
         For Each R In (From A In D Order By A.科室 Ascending, A.物品名称 Ascending, A.单价)
             ' A subtotal is written when the department changes, never before the first row.
             ' Example: A qty 3 and 5, then B qty 4 gives A, A, 小计 8, B, 小计 4, 合计 12.
-            If R.科室 <> 上一个签名 And 上一个签名 <> "" Then
+            If R.科室 <> 上一个科室 And 上一个科室 <> "" Then
                 Dim R2 As New AppWS.BagRecSumFid2Rec
                 R2.科室 = "小计"
                 R2.物品名称 = ""
@@ -51,7 +51,7 @@ Public Class FrmPPSumFid2
             总计.数量 += R.数量
             小计.金额 += R.金额
             总计.金额 += R.金额
-            上一个签名 = R.科室
+            上一个科室 = R.科室
         Next
         If 小计.科室 <> "" Then
             Dim R2 As New AppWS.BagRecSumFid2Rec
