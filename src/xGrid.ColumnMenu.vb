@@ -1,5 +1,5 @@
 Partial Public Class xGrid
-    Private Class ColPropertys
+    Private Class ColProperties
         Public ColName As String = ""
         Public ColDisplayName As String = ""
         Public Width As Integer = 100
@@ -10,14 +10,14 @@ Partial Public Class xGrid
     End Class
     Private mMouseClickColumn As DataGridViewColumn
     Private Sub BeginEditColumnHeaderText() '右弹菜单"修改名称"事件
-        Dim oo As String = InputBox("请输入新的名称:", "修改名称", mMouseClickColumn.HeaderText)
-        If String.IsNullOrEmpty(oo) Then Exit Sub
-        mMouseClickColumn.HeaderText = oo
+        Dim NewText As String = InputBox("请输入新的名称:", "修改名称", mMouseClickColumn.HeaderText)
+        If String.IsNullOrEmpty(NewText) Then Exit Sub
+        mMouseClickColumn.HeaderText = NewText
     End Sub
-    Private Sub MovewColumnHeaderText()  '右弹菜单"恢复为原名称"事件
+    Private Sub RestoreColumnHeaderText()  '右弹菜单"恢复为原名称"事件
         mMouseClickColumn.HeaderText = mMouseClickColumn.Name
     End Sub
-    Private Sub MnuColumn2intR() '两位小数并右对齐
+    Private Sub MnuColumn2DecimalRight() '两位小数并右对齐
         mMouseClickColumn.DefaultCellStyle.Format = "0.00"
         mMouseClickColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
     End Sub
@@ -30,7 +30,7 @@ Partial Public Class xGrid
     Private Sub MnuColCenter() '居中
         mMouseClickColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
     End Sub
-    Private Sub MnuColumn2int() '两位小数
+    Private Sub MnuColumn2Decimal() '两位小数
         mMouseClickColumn.DefaultCellStyle.Format = "0.00"
         mMouseClickColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
     End Sub

@@ -139,12 +139,12 @@ Partial Public Class xGrid
 
     Public Sub PrintGrid(Title As String,
                         UserName As String,
-                        NowDatatime As Date,
+                        NowDatetime As Date,
                         Optional BeginAndEndDatetime As String = "",
                         Optional isDefPrinter As Boolean = True,
                         Optional Landscape As Boolean = False)
         Dim p As New PrintService
-        p.Print(Me, Title, UserName, NowDatatime, BeginAndEndDatetime, isDefPrinter, Landscape)
+        p.Print(Me, Title, UserName, NowDatetime, BeginAndEndDatetime, isDefPrinter, Landscape)
     End Sub
     Public Event aOpenFromExcelTitleLoaded()
     Public Event aOpenFromExcelValue(ColumnIndex As Integer, ByRef Value As String)
@@ -233,15 +233,15 @@ Partial Public Class xGrid
     End Function
 
     Private Function GetSheetName(Sheets As Object, ByRef mSheetName As String, ByRef isTitle As Boolean) As Boolean
-        Dim z As New Form
-        z.Text = "请选择Excel工作表"
-        z.Size = New Size(443, 326)
-        z.StartPosition = FormStartPosition.CenterScreen
-        z.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
-        z.MinimizeBox = False
-        z.MaximizeBox = False
+        Dim SheetDialog As New Form
+        SheetDialog.Text = "请选择Excel工作表"
+        SheetDialog.Size = New Size(443, 326)
+        SheetDialog.StartPosition = FormStartPosition.CenterScreen
+        SheetDialog.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
+        SheetDialog.MinimizeBox = False
+        SheetDialog.MaximizeBox = False
         Dim ListBox1 As New ListBox
-        z.Controls.Add(ListBox1)
+        SheetDialog.Controls.Add(ListBox1)
         ListBox1.Size = New Size(399, 184)
         ListBox1.Location = New Point(13, 13)
 
@@ -251,19 +251,19 @@ Partial Public Class xGrid
         ListBox1.Visible = True
 
         Dim mCheck As New CheckBox
-        z.Controls.Add(mCheck)
+        SheetDialog.Controls.Add(mCheck)
         mCheck.Location = New Point(13, 214)
         mCheck.Text = "有标题行"
         mCheck.Checked = True
 
         Dim cmdOK As New Button
-        z.Controls.Add(cmdOK)
+        SheetDialog.Controls.Add(cmdOK)
         cmdOK.Text = "确定"
         cmdOK.Location = New Point(256, 253)
         cmdOK.Size = New Size(75, 23)
 
         Dim cmdCancel As New Button
-        z.Controls.Add(cmdCancel)
+        SheetDialog.Controls.Add(cmdCancel)
         cmdCancel.Text = "取消"
 
         cmdCancel.Location = New Point(337, 253)
@@ -274,7 +274,7 @@ Partial Public Class xGrid
 
         AddHandler cmdCancel.Click,
              Sub(ByVal sender As Object, ByVal e As EventArgs)
-                 z.Close()
+                 SheetDialog.Close()
              End Sub
         AddHandler cmdOK.Click,
          Sub(ByVal sender As Object, ByVal e As EventArgs)
@@ -284,8 +284,8 @@ Partial Public Class xGrid
              End If
              SelSheetName = ListBox1.SelectedItem.ToString
              SelIsTitle = mCheck.Checked
-             z.DialogResult = System.Windows.Forms.DialogResult.OK
-             z.Close()
+             SheetDialog.DialogResult = System.Windows.Forms.DialogResult.OK
+             SheetDialog.Close()
          End Sub
         AddHandler ListBox1.DoubleClick,
          Sub(ByVal sender As Object, ByVal e As EventArgs)
@@ -295,14 +295,14 @@ Partial Public Class xGrid
              End If
              SelSheetName = ListBox1.SelectedItem.ToString
              SelIsTitle = mCheck.Checked
-             z.DialogResult = System.Windows.Forms.DialogResult.OK
-             z.Close()
+             SheetDialog.DialogResult = System.Windows.Forms.DialogResult.OK
+             SheetDialog.Close()
          End Sub
 
-        z.AcceptButton = cmdOK
-        z.CancelButton = cmdCancel
+        SheetDialog.AcceptButton = cmdOK
+        SheetDialog.CancelButton = cmdCancel
 
-        If z.ShowDialog <> System.Windows.Forms.DialogResult.OK Then Return False
+        If SheetDialog.ShowDialog <> System.Windows.Forms.DialogResult.OK Then Return False
         mSheetName = SelSheetName
         isTitle = SelIsTitle
         Return True
@@ -326,7 +326,7 @@ Partial Public Class xGrid
 
 
     Public Property DB As ClsDB
-    Private ColPropertyList As New List(Of ColPropertys)
+    Private ColPropertyList As New List(Of ColProperties)
     '从数据库中读取表格列名样式
     Private Sub ColPropertyListFromDB(Optional RecType As xGridDBRecTypes = xGridDBRecTypes.Normal, Optional ByVal FromTableName As String = "")
         Dim TableName As String = Me.TableName
@@ -341,7 +341,7 @@ Partial Public Class xGrid
     Private Sub ColPropertyListFromGrid()
         ColPropertyList.Clear()
         For Each c As DataGridViewColumn In Columns
-            Dim cp As New ColPropertys
+            Dim cp As New ColProperties
             cp.CellAlignment = c.DefaultCellStyle.Alignment
             cp.ColDisplayName = c.HeaderText
             cp.ColName = c.Name
@@ -431,67 +431,67 @@ Partial Public Class xGrid
     Private Sub GridFindText_B(FindText As String)
         Dim mFindTJ As New List(Of ClsFindTJ)
         If Not FindText = "" Then
-            Dim f() As String = FindText.Split(";")
-            Dim f1 As String
-            For Each f1 In f
-                If Not f1 = "" Then
-                    Dim f2 = New ClsFindTJ
-                    Dim f3() As String
-                    Dim f4() As String
-                    f3 = f1.Split("=")
-                    If f3.Length = 1 Then
-                        f4 = f1.Split(":")
-                        If f4.Length = 1 Then
-                            f2.Value = f1
-                            f2.FidName = ""
+            Dim Parts() As String = FindText.Split(";")
+            Dim Part As String
+            For Each Part In Parts
+                If Not Part = "" Then
+                    Dim Cond = New ClsFindTJ
+                    Dim ByEquals() As String
+                    Dim ByColon() As String
+                    ByEquals = Part.Split("=")
+                    If ByEquals.Length = 1 Then
+                        ByColon = Part.Split(":")
+                        If ByColon.Length = 1 Then
+                            Cond.Value = Part
+                            Cond.FidName = ""
                         Else
-                            f2.Value = f4(1)
-                            f2.FidName = f4(0)
-                            f2.GuanXi = ClsFindTJ.EnGuanXi.BaoHan
+                            Cond.Value = ByColon(1)
+                            Cond.FidName = ByColon(0)
+                            Cond.GuanXi = ClsFindTJ.EnGuanXi.BaoHan
                         End If
                     Else
-                        f2.Value = f3(1)
-                        f2.FidName = f3(0)
-                        f2.GuanXi = ClsFindTJ.EnGuanXi.DenYu
+                        Cond.Value = ByEquals(1)
+                        Cond.FidName = ByEquals(0)
+                        Cond.GuanXi = ClsFindTJ.EnGuanXi.DenYu
                     End If
 
-                    mFindTJ.Add(f2)
+                    mFindTJ.Add(Cond)
                 End If
             Next
         End If
         mVisibleRowCount = 0
         For Each a As DataGridViewRow In Rows
-            Dim NowBoolean As Boolean = True
+            Dim RowMatches As Boolean = True
             For Each b In mFindTJ
-                Dim NowBoolBoolean = False
+                Dim CellMatches = False
                 For Each c As DataGridViewCell In a.Cells
                     If c.Visible Then
                         If b.FidName = "" Then
                             If c.FormattedValue.ToString.IndexOf(b.Value) >= 0 Then
-                                NowBoolBoolean = True
+                                CellMatches = True
                                 Exit For
                             End If
                         Else
                             If Me.Columns(c.ColumnIndex).HeaderText = b.FidName Then
                                 Select Case b.GuanXi
                                     Case ClsFindTJ.EnGuanXi.DenYu
-                                        If c.FormattedValue.ToString = b.Value Then NowBoolBoolean = True
+                                        If c.FormattedValue.ToString = b.Value Then CellMatches = True
                                     Case ClsFindTJ.EnGuanXi.BaoHan
-                                        If c.FormattedValue.ToString.IndexOf(b.Value) >= 0 Then NowBoolBoolean = True
+                                        If c.FormattedValue.ToString.IndexOf(b.Value) >= 0 Then CellMatches = True
                                 End Select
                                 Exit For
                             End If
                         End If
                     End If
                 Next
-                If Not NowBoolBoolean Then
-                    NowBoolean = False
+                If Not CellMatches Then
+                    RowMatches = False
                     Exit For
                 End If
 
             Next
-            a.Visible = NowBoolean
-            If NowBoolean Then mVisibleRowCount += 1
+            a.Visible = RowMatches
+            If RowMatches Then mVisibleRowCount += 1
         Next
     End Sub
     Private mVisibleRowCount As Integer = 0
@@ -679,13 +679,13 @@ Partial Public Class xGrid
             mMnuSaveToDef = value
         End Set
     End Property
-    Public ReadOnly Property SelRow(Optional ThowError As Boolean = True) As DataGridViewRow   '返回选择的单个行，如果没有选择，则ThowError控制是否返回错误
+    Public ReadOnly Property SelRow(Optional ThrowError As Boolean = True) As DataGridViewRow   '返回选择的单个行，如果没有选择，则ThrowError控制是否返回错误
         Get
             If Me.SelectedRows.Count < 1 Then
-                If ThowError Then Throw New Exception("没有选择记录!") Else Return Nothing
+                If ThrowError Then Throw New Exception("没有选择记录!") Else Return Nothing
             Else
                 If Me.SelectedRows.Count > 1 Then
-                    If ThowError Then Throw New Exception("只能选择一个记录!") Else Return Nothing
+                    If ThrowError Then Throw New Exception("只能选择一个记录!") Else Return Nothing
                 Else
                     Return Me.SelectedRows(0)
                 End If
@@ -714,20 +714,20 @@ Partial Public Class xGrid
         End Get
     End Property
 
-    Public ReadOnly Property SelRowIntID(Optional ThowError As Boolean = True) As Integer
+    Public ReadOnly Property SelRowIntID(Optional ThrowError As Boolean = True) As Integer
         Get
-            Return SelRowIntID(0, ThowError)
+            Return SelRowIntID(0, ThrowError)
         End Get
     End Property
     '返回选择的单个行，数据ID，ColumnID为获取的列位置
-    Public ReadOnly Property SelRowIntID(ColumnID As Integer, Optional ThowError As Boolean = True) As Integer
+    Public ReadOnly Property SelRowIntID(ColumnID As Integer, Optional ThrowError As Boolean = True) As Integer
         Get
             Dim NowRow As DataGridViewRow
-            NowRow = SelRow(ThowError)
+            NowRow = SelRow(ThrowError)
             If NowRow Is Nothing Then Return -1
             Dim Id As Integer = 0
             If Not Integer.TryParse(NowRow.Cells(ColumnID).Value, Id) Then
-                If ThowError Then Throw New Exception("ID非数字") Else Return -1
+                If ThrowError Then Throw New Exception("ID非数字") Else Return -1
             Else
                 Return Id
             End If
@@ -750,11 +750,11 @@ Partial Public Class xGrid
                 If ShowErrMsg Then MsgBox("没有选择记录!", MsgBoxStyle.Information)
                 Return Nothing
             Else
-                Dim mll As New List(Of DataGridViewRow)
+                Dim RowList As New List(Of DataGridViewRow)
                 For Each d In Me.SelectedRows
-                    mll.Add(CType(d, DataGridViewRow))
+                    RowList.Add(CType(d, DataGridViewRow))
                 Next
-                Return mll
+                Return RowList
             End If
         End Get
     End Property
@@ -777,12 +777,12 @@ Partial Public Class xGrid
                          Select A, Count
                          Order By A
 
-            Dim ig As Integer = 0
+            Dim SumCount As Integer = 0
             For Each k In result
                 SumTable.Rows.Add(k.A, k.Count)
-                ig += k.Count
+                SumCount += k.Count
             Next
-            If AddSum Then SumTable.Rows.Add("合计", ig)   '求和
+            If AddSum Then SumTable.Rows.Add("合计", SumCount)   '求和
             Return SumTable
         End Get
     End Property
@@ -842,7 +842,7 @@ Partial Public Class xGrid
 
     Private mColEventLst As New List(Of ClsEventClickItem)
 
-    Public Sub ColShaiXunAdd(ColName As String, OnClick As EventHandler, OnClickCancel As EventHandler)
+    Public Sub ColShaiXuanAdd(ColName As String, OnClick As EventHandler, OnClickCancel As EventHandler)
         Dim ii As New ClsEventClickItem
         ii.ColName = ColName
         ii.OnClickHandler = OnClick
@@ -893,14 +893,14 @@ Partial Public Class xGrid
         AddColRightMenu_ShaiXuan()
         AddColRightMenu("修改名称(&N)...", AddressOf BeginEditColumnHeaderText)
         If Not mMouseClickColumn.HeaderText = mMouseClickColumn.Name Then
-            AddColRightMenu("恢复为原名称:" & mMouseClickColumn.Name, AddressOf MovewColumnHeaderText)
+            AddColRightMenu("恢复为原名称:" & mMouseClickColumn.Name, AddressOf RestoreColumnHeaderText)
         End If
 
-        AddColRightMenu("两位小数并右对齐(&L)", AddressOf MnuColumn2intR)
-        Dim mnuDUiQi As ToolStripMenuItem = MnuP.Items.Add("对齐方式(&A)")
-        Dim mnuDL As ToolStripMenuItem = mnuDUiQi.DropDownItems.Add("左对齐(&L)", Nothing, AddressOf MnuColLeft)
-        Dim mnuDR As ToolStripMenuItem = mnuDUiQi.DropDownItems.Add("右对齐(&R)", Nothing, AddressOf MnuColRight)
-        Dim mnuDC As ToolStripMenuItem = mnuDUiQi.DropDownItems.Add("居中(&C)", Nothing, AddressOf MnuColCenter)
+        AddColRightMenu("两位小数并右对齐(&L)", AddressOf MnuColumn2DecimalRight)
+        Dim mnuDuiQi As ToolStripMenuItem = MnuP.Items.Add("对齐方式(&A)")
+        Dim mnuDL As ToolStripMenuItem = mnuDuiQi.DropDownItems.Add("左对齐(&L)", Nothing, AddressOf MnuColLeft)
+        Dim mnuDR As ToolStripMenuItem = mnuDuiQi.DropDownItems.Add("右对齐(&R)", Nothing, AddressOf MnuColRight)
+        Dim mnuDC As ToolStripMenuItem = mnuDuiQi.DropDownItems.Add("居中(&C)", Nothing, AddressOf MnuColCenter)
         Select Case mMouseClickColumn.DefaultCellStyle.Alignment
             Case DataGridViewContentAlignment.MiddleRight
                 mnuDR.Checked = True
@@ -910,24 +910,24 @@ Partial Public Class xGrid
                 mnuDL.Checked = True
         End Select
 
-        Dim mnuName As ToolStripMenuItem = MnuP.Items.Add("显示格式(&F)")
-        AddColRightMenu(mnuName, "两位小数的数字(&N)", AddressOf MnuColumn2int)
-        AddColRightMenu(mnuName, "仅日期(&D)", AddressOf MnuColumnNoTime)
-        AddColRightMenu(mnuName, "日期和时间(&T)", AddressOf MnuColumnHaveTime)
-        AddColRightMenu(mnuName, "原样显示(&B)", AddressOf MnuColumnNoFormat)
-        AddColRightMenu(mnuName, "自定义样式(&B)...", AddressOf MnuColumnDefFormat)
+        Dim mnuFormat As ToolStripMenuItem = MnuP.Items.Add("显示格式(&F)")
+        AddColRightMenu(mnuFormat, "两位小数的数字(&N)", AddressOf MnuColumn2Decimal)
+        AddColRightMenu(mnuFormat, "仅日期(&D)", AddressOf MnuColumnNoTime)
+        AddColRightMenu(mnuFormat, "日期和时间(&T)", AddressOf MnuColumnHaveTime)
+        AddColRightMenu(mnuFormat, "原样显示(&B)", AddressOf MnuColumnNoFormat)
+        AddColRightMenu(mnuFormat, "自定义样式(&B)...", AddressOf MnuColumnDefFormat)
 
-        Dim bo As Boolean = False
+        Dim HasHidden As Boolean = False
         Dim numShow = 0
         For Each c As DataGridViewColumn In Columns
             If Not c.Visible Then
-                bo = True
+                HasHidden = True
             Else
                 numShow += 1
             End If
         Next
         If numShow > 1 Then MnuP.Items.Add("隐藏(&H)", Nothing, AddressOf MnuColHide)
-        If bo Then
+        If HasHidden Then
             ItemV.DropDownItems.Clear()
             ItemV.Text = "显示(&V)"
             MnuP.Items.Add(ItemV)
