@@ -1,5 +1,4 @@
 Imports System.Drawing.Printing
-Imports Microsoft.Office.Interop
 Partial Public Class xGrid
     Private Class PrintService
         Dim StrFormat As StringFormat
@@ -119,7 +118,7 @@ Partial Public Class xGrid
                 If PageNo = 1 Then
                     For Each GridCol As DataGridViewColumn In gridDispCols
                         If GridCol.Visible Then
-                            Dim NewWidth As Integer = CType(GridCol.Width, Integer)
+                            Dim NewWidth As Integer = GridCol.Width
                             HeaderHeight = 33
                             ColumnLefts.Add(NLeftMargin)
                             ColumnWidths.Add(NewWidth)
@@ -144,10 +143,9 @@ Partial Public Class xGrid
 
                             ' 画字符串列头
                             e.Graphics.DrawString(PrintTitle, New Font(f2, FontStyle.Bold), Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - e.Graphics.MeasureString(PrintTitle, New Font(f2, FontStyle.Bold), e.MarginBounds.Width).Width) \ 2, e.MarginBounds.Top - e.Graphics.MeasureString(PrintTitle, New Font(f2, FontStyle.Bold), e.MarginBounds.Width).Height - 13, StrFormat)
-                            Dim Today As String = mNowDate.ToString("yyyy-MM-dd HH:mm:ss")
-                            Today = "打印:" & mUserName
-                            e.Graphics.DrawString(Today, New Font(f1, FontStyle.Bold), Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top - e.Graphics.MeasureString(PrintTitle, New Font(New Font(f1, FontStyle.Bold), FontStyle.Bold), e.MarginBounds.Width).Height - 10)
-                            e.Graphics.DrawString(Me.mBeginAndEndDatetime, f1, Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - (e.Graphics.MeasureString(Me.mBeginAndEndDatetime, f1, e.MarginBounds.Width).Width)), e.MarginBounds.Top - e.Graphics.MeasureString(PrintTitle, New Font(New Font(f1, FontStyle.Bold), FontStyle.Bold), e.MarginBounds.Width).Height - 10)
+                            Dim PrintedBy As String = "打印:" & mUserName
+                            e.Graphics.DrawString(PrintedBy, New Font(f1, FontStyle.Bold), Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top - e.Graphics.MeasureString(PrintTitle, New Font(f1, FontStyle.Bold), e.MarginBounds.Width).Height - 10)
+                            e.Graphics.DrawString(Me.mBeginAndEndDatetime, f1, Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - (e.Graphics.MeasureString(Me.mBeginAndEndDatetime, f1, e.MarginBounds.Width).Width)), e.MarginBounds.Top - e.Graphics.MeasureString(PrintTitle, New Font(f1, FontStyle.Bold), e.MarginBounds.Width).Height - 10)
 
                             NTopMargin = e.MarginBounds.Top
 
@@ -203,8 +201,7 @@ Partial Public Class xGrid
         End Sub
         Private Sub DrawGridFooter(ByVal e As Drawing.Printing.PrintPageEventArgs, ByVal RowsPerPage As Integer)
             Dim f3 = New Font("宋体", 9)
-            Dim NumTotal As Double = 0.0
-            NumTotal = grid.Rows.Count
+            Dim NumTotal As Double = grid.Rows.Count
             Dim FooterText As String = " 第 " & PageNo.ToString() & " 页 共 " & Math.Ceiling(NumTotal / RowsPerPage).ToString() & " 页        打印时间:" & mNowDate.ToString("yyyy-MM-dd HH:mm:ss")
             e.Graphics.DrawString(FooterText, f3, Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - e.Graphics.MeasureString(FooterText, f3, e.MarginBounds.Width).Width) / 2, e.MarginBounds.Top + e.MarginBounds.Height + 31)
             f3.Dispose()
