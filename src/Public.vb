@@ -33,7 +33,7 @@ Public Class ClsPublic
     Public Function ToolStripItemAdd(ByVal ToolObj As ToolStripDropDownButton, ByVal Text As String) As System.Windows.Forms.ToolStripItem
         Return ToolObj.DropDownItems.Add(Text)
     End Function
-    Public Function ToolStripItemAddMastSel(ByVal Grid As xGrid, ByVal ToolObj As ToolStripDropDownButton, ByVal Text As String, ByVal Evt As EventHandler) As System.Windows.Forms.ToolStripMenuItem
+    Public Function ToolStripItemAddMustSel(ByVal Grid As xGrid, ByVal ToolObj As ToolStripDropDownButton, ByVal Text As String, ByVal Evt As EventHandler) As System.Windows.Forms.ToolStripMenuItem
         Return ToolObj.DropDownItems.Add(Text, Nothing, Sub()
                                                             Try
                                                                 If Grid(True) Is Nothing Then Exit Sub
@@ -43,7 +43,7 @@ Public Class ClsPublic
                                                             End Try
                                                         End Sub)
     End Function
-    Public Function ToolStripItemAddMastSels(ByVal Grid As xGrid, ByVal ToolObj As ToolStripDropDownButton, ByVal Text As String, ByVal Evt As EventHandler) As System.Windows.Forms.ToolStripMenuItem
+    Public Function ToolStripItemAddMustSels(ByVal Grid As xGrid, ByVal ToolObj As ToolStripDropDownButton, ByVal Text As String, ByVal Evt As EventHandler) As System.Windows.Forms.ToolStripMenuItem
         Return ToolObj.DropDownItems.Add(Text, Nothing, Sub()
                                                             Try
                                                                 If Grid.SelRows(True) Is Nothing Then Exit Sub
@@ -66,7 +66,7 @@ Public Class ClsPublic
     Public Function ToolStripItemAdd(ByVal ToolObj As ToolStripMenuItem, ByVal Text As String) As System.Windows.Forms.ToolStripItem
         Return ToolObj.DropDownItems.Add(Text)
     End Function
-    Public Function ToolStripItemAddMastSel(ByVal Grid As xGrid, ByVal ToolObj As ToolStripMenuItem, ByVal Text As String, ByVal Evt As EventHandler) As System.Windows.Forms.ToolStripMenuItem
+    Public Function ToolStripItemAddMustSel(ByVal Grid As xGrid, ByVal ToolObj As ToolStripMenuItem, ByVal Text As String, ByVal Evt As EventHandler) As System.Windows.Forms.ToolStripMenuItem
         Return ToolObj.DropDownItems.Add(Text, Nothing, Sub()
                                                             Try
                                                                 If Grid(True) Is Nothing Then Exit Sub
@@ -76,7 +76,7 @@ Public Class ClsPublic
                                                             End Try
                                                         End Sub)
     End Function
-    Public Function ToolStripItemAddMastSels(ByVal Grid As xGrid, ByVal ToolObj As ToolStripMenuItem, ByVal Text As String, ByVal Evt As EventHandler) As System.Windows.Forms.ToolStripMenuItem
+    Public Function ToolStripItemAddMustSels(ByVal Grid As xGrid, ByVal ToolObj As ToolStripMenuItem, ByVal Text As String, ByVal Evt As EventHandler) As System.Windows.Forms.ToolStripMenuItem
         Return ToolObj.DropDownItems.Add(Text, Nothing, Sub()
                                                             Try
                                                                 If Grid.SelRows(True) Is Nothing Then Exit Sub
@@ -133,7 +133,7 @@ Public Class ClsPublic
                 Return mGuidFileName
             End Get
         End Property
-        Public ReadOnly Property FileDate() As Byte()
+        Public ReadOnly Property FileData() As Byte()
             Get
                 Return File.ReadAllBytes(FileName)
             End Get
@@ -317,22 +317,22 @@ Public Class ClsPublic
     End Function
 
     Public Function MD5Array(ByVal isSource() As Byte, Optional ByVal MD5Type As EnMD5Type = EnMD5Type.Bit32) As String
-        Dim ByteSignaure() As Byte = System.Security.Cryptography.CryptoConfig.CreateFromName("MD5").ComputeHash(isSource)
+        Dim ByteSignature() As Byte = System.Security.Cryptography.CryptoConfig.CreateFromName("MD5").ComputeHash(isSource)
 
-        Dim tmpStringBuilder As String = ""
+        Dim HexText As String = ""
         Select Case MD5Type
             Case EnMD5Type.Bit16
                 For i As Integer = 4 To 11
-                    tmpStringBuilder &= Hex(ByteSignaure(i)).PadLeft(2, "0").ToLower
+                    HexText &= Hex(ByteSignature(i)).PadLeft(2, "0").ToLower
                 Next
             Case Else
                 For i As Integer = 0 To 15
-                    tmpStringBuilder &= Hex(ByteSignaure(i)).PadLeft(2, "0").ToLower
+                    HexText &= Hex(ByteSignature(i)).PadLeft(2, "0").ToLower
                 Next
         End Select
 
 
-        Return tmpStringBuilder
+        Return HexText
 
     End Function
 
@@ -458,18 +458,13 @@ Public Class ClsPublic
 
         Private Function TruncateHash(ByVal key As String, ByVal length As Integer) As Byte()
             Dim sha1 As SHA1CryptoServiceProvider = Nothing
-            Dim tmpSha1 As SHA1CryptoServiceProvider = Nothing
-            Dim hash() As Byte
-            hash = Nothing
+            Dim hash() As Byte = Nothing
             Try
-                tmpSha1 = New SHA1CryptoServiceProvider
-                sha1 = tmpSha1
-                tmpSha1 = Nothing
+                sha1 = New SHA1CryptoServiceProvider
                 Dim keyBytes() As Byte = Encoding.Unicode.GetBytes(key)
                 hash = sha1.ComputeHash(keyBytes)
                 ReDim Preserve hash(length - 1)
             Finally
-                If Not IsNothing(tmpSha1) Then tmpSha1.Dispose()
                 If Not IsNothing(sha1) Then sha1.Dispose()
             End Try
             Return hash
