@@ -1,4 +1,4 @@
-' Jobs 1 to 3: 物品包配置, 科室（中转箱）配置 and 修改我的密码, opened as FrmMain opens them.
+' 物品包配置, 科室（中转箱）配置 and 修改我的密码, opened as FrmMain opens them.
 Public Class ConfigTests
     Private Shared Sub SelectId(ByVal Grid As xGrid, ByVal Id As Integer)
         Session.SelectRow(Grid, Array.IndexOf(Session.Column(Grid, "ID"), Id.ToString))

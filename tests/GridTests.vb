@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports System.Reflection
 
-' Jobs 6 to 8 on a report's grid: export to Excel (the stand-in), printing (the CUPS PDF printer)
+' A report's grid: export to Excel (the stand-in), printing (the CUPS PDF printer)
 ' and the grid's right-click menus.
 Public Class GridTests
     ' Runs an export and reads back the file that "showing" Excel wrote; its path is printed.

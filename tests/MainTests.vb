@@ -1,4 +1,4 @@
-' Job 9: the main window, its left menu (xMenuItem) and its menu bar.
+' The main window, its left menu (xMenuItem) and its menu bar.
 Public Class MainTests
     Private Shared Function LeftMenus(ByVal Main As FrmMain) As List(Of xMenuItem)
         Return Main.PanMenu.Controls.OfType(Of xMenuItem).OrderBy(Function(m) m.Top).ToList

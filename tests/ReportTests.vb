@@ -1,4 +1,4 @@
-' Jobs 4 and 5: 无菌物品收发明细表 and 无菌物品收发汇总表, opened as FrmMain opens them.
+' 无菌物品收发明细表 and 无菌物品收发汇总表, opened as FrmMain opens them.
 Public Class ReportTests
     Private Shared Function Menu(ByVal Frm As FrmPP, ByVal Text As String) As ToolStripItem
         Return Frm.CmdOpt.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = Text)

@@ -1,4 +1,4 @@
-' The rules the jobs rest on: ClsPublic's dates and money, ModPublic's text helpers and
+' The rules the screens rest on: ClsPublic's dates and money, ModPublic's text helpers and
 ' ClsDB.ShellWebService.
 Public Class RuleTests
     <Fact>

@@ -1,4 +1,4 @@
-' Job 0: the start, the login and the main window.
+' The start, the login and the main window.
 Public Class StartTests
     <Fact>
     Public Sub LoginIsRefusedWithTheServersMessageThenAcceptedWithTheKey()
