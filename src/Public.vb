@@ -422,16 +422,13 @@ Public Class ClsPublic
         btw.Close()
         GS.Close()
         ms.Close()
-        Dim data As Byte() = ms.ToArray()
-        Return data
+        Return ms.ToArray()
     End Function
     Public Function GZipString(ByVal Text As String) As Byte()
-        Dim data As Byte() = System.Text.Encoding.UTF8.GetBytes(Text)
-        Return GZip(data)
+        Return GZip(System.Text.Encoding.UTF8.GetBytes(Text))
     End Function
     Public Function UnZipString(ByVal Text As Byte()) As String
-        Dim data As Byte() = UnZip(Text)
-        Return System.Text.Encoding.UTF8.GetString(data)
+        Return System.Text.Encoding.UTF8.GetString(UnZip(Text))
     End Function
     Public Function UnZip(ByVal Value As Byte()) As Byte()
         Dim ms As New System.IO.MemoryStream(Value)

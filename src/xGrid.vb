@@ -39,8 +39,7 @@ Partial Public Class xGrid
         Dim ms As New MemoryStream(BP.UnZip(Value))
         Dim bf As New BinaryFormatter()
         bf.Binder = New DataTableBinder
-        Dim t = DirectCast(bf.Deserialize(ms), DataTable)
-        Me.DataSource = t
+        Me.DataSource = DirectCast(bf.Deserialize(ms), DataTable)
         mDataSourceWebserviceZIPByteArray = Value
     End Sub
     '只允许读出DataTable及其序列化所用的类型，其他类型拒绝
@@ -214,11 +213,10 @@ Partial Public Class xGrid
     End Sub
     Private Function GetSheetTitle(Index As Integer) As String
         If Index > 255 Then Throw New Exception("Excel最多支持255列")
-        Dim ix As Integer = Index
         Dim NowCX As Integer = 64
         Dim Shang As Integer = 0
         Dim i As Integer
-        For i = 1 To ix
+        For i = 1 To Index
             NowCX += 1
             If NowCX > Asc("Z"c) Then
                 NowCX = Asc("A"c)
@@ -228,7 +226,7 @@ Partial Public Class xGrid
         If Shang = 0 Then
             Return Chr(NowCX).ToString
         Else
-            Return (Chr(64 + Shang) & Chr(NowCX)).ToString
+            Return Chr(64 + Shang) & Chr(NowCX)
         End If
     End Function
 
