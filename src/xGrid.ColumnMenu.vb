@@ -30,10 +30,6 @@ Partial Public Class xGrid
     Private Sub MnuColCenter() '居中
         mMouseClickColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
     End Sub
-    Private Sub MnuColumn2Decimal() '两位小数
-        mMouseClickColumn.DefaultCellStyle.Format = "0.00"
-        mMouseClickColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-    End Sub
     Private Sub MnuColumnNoTime() '仅日期
         mMouseClickColumn.DefaultCellStyle.Format = "yyyy-MM-dd"
         mMouseClickColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter

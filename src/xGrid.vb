@@ -909,7 +909,7 @@ Partial Public Class xGrid
         End Select
 
         Dim mnuFormat As ToolStripMenuItem = MnuP.Items.Add("显示格式(&F)")
-        AddColRightMenu(mnuFormat, "两位小数的数字(&N)", AddressOf MnuColumn2Decimal)
+        AddColRightMenu(mnuFormat, "两位小数的数字(&N)", AddressOf MnuColumn2DecimalRight)
         AddColRightMenu(mnuFormat, "仅日期(&D)", AddressOf MnuColumnNoTime)
         AddColRightMenu(mnuFormat, "日期和时间(&T)", AddressOf MnuColumnHaveTime)
         AddColRightMenu(mnuFormat, "原样显示(&B)", AddressOf MnuColumnNoFormat)
